@@ -273,19 +273,29 @@ Public Class Form1
             Me.TopMost = False
         End If
     End Sub
+    ' Set while one interval box is being copied into the other. Under Mono a ToolStripTextBox
+    ' raises TextChanged twice for one Text set, the first time with the old text, so without it
+    ' the two handlers would set each other back without end.
+    Private copyingUpdate As Boolean
     Private Sub txtUpdate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUpdate.TextChanged
         ' An emptied box is set to "1" and mirrored to the other box, so both always hold the
         ' same, non-empty interval.
+        If copyingUpdate Then Exit Sub
+        copyingUpdate = True
         If txtUpdate.Text = "" Then
             txtUpdate.Text = "1"
         End If
         txtUpdate1.Text = txtUpdate.Text
+        copyingUpdate = False
     End Sub
     Private Sub txtUpdate1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUpdate1.TextChanged
+        If copyingUpdate Then Exit Sub
+        copyingUpdate = True
         If txtUpdate1.Text = "" Then
             txtUpdate1.Text = "1"
         End If
         txtUpdate.Text = txtUpdate1.Text
+        copyingUpdate = False
     End Sub
     Private Sub btnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShow.Click
         Me.WindowState = FormWindowState.Normal

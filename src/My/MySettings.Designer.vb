@@ -44,4 +44,16 @@ Namespace My
             End Get
         End Property
     End Class
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        Friend ReadOnly Property Settings() As Global.Drive_Data_Rate.My.MySettings
+            Get
+                Return Global.Drive_Data_Rate.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
