@@ -103,6 +103,21 @@ Public Class Form1Tests
     End Sub
 
     <Test>
+    Public Sub J5_WritesShowAsWriteRate()
+        OpenForm()
+        form.cboDrives.SelectedItem = RootEntry()
+        Dim block(4 * 1024 * 1024 - 1) As Byte
+        Using file As New IO.FileStream(IO.Path.Combine(folder, "data"), IO.FileMode.Create)
+            Assert.That(WaitFor(Function()
+                                    file.Write(block, 0, block.Length)
+                                    file.Flush(True)
+                                    Return form.txtWrite.Text <> "" AndAlso Not form.txtWrite.Text.StartsWith("0.00 KB")
+                                End Function), [Is].True)
+        End Using
+        Assert.That(form.txtWrite.Text, Does.Match("^[\d,]+\.\d\d KB ~ [\d,]+\.\d\d MB$"))
+    End Sub
+
+    <Test>
     Public Sub J6_RefreshRebuildsTheDriveList()
         OpenForm()
         Dim shown As New List(Of String)
