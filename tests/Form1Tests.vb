@@ -13,6 +13,7 @@ Public Class Form1Tests
         Environment.CurrentDirectory = folder
     End Sub
 
+    ' Ends the message loop that the forms started, so that the test domain unloads sooner.
     <OneTimeTearDown>
     Public Sub EndApplication()
         Application.Exit()
