@@ -180,22 +180,22 @@ Public Class Form1
                 MessageBox.Show("Error: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             Dim startTime As String
-            ' The two interval boxes are kept equal. A positive interval sleeps once here, then
-            ' the block below falls to its 500 ms branch, so each pass takes the interval plus 500
-            ' ms.
+            Dim interval As Integer
+            ' The two interval boxes are kept equal. A positive interval sleeps once here and the
+            ' block below is skipped; an interval that is not a positive Integer sleeps 500 ms.
             If txtUpdate.Text <> "" Then
-                If txtUpdate.Text > 0 Then
-                    Threading.Thread.Sleep(CInt(txtUpdate.Text))
+                If Integer.TryParse(txtUpdate.Text, interval) AndAlso interval > 0 Then
+                    Threading.Thread.Sleep(interval)
                     startTime = 1
                 Else
                     startTime = 0
                 End If
             End If
             If txtUpdate1.Text <> "" Then
-                If txtUpdate1.Text > 0 And startTime = 0 Then
-                    Threading.Thread.Sleep(txtUpdate1.Text)
+                If Integer.TryParse(txtUpdate1.Text, interval) AndAlso interval > 0 And startTime = 0 Then
+                    Threading.Thread.Sleep(interval)
                     startTime = 1
-                Else
+                ElseIf startTime = 0 Then
                     Threading.Thread.Sleep(500)
                     startTime = 0
                 End If

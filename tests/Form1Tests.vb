@@ -119,6 +119,16 @@ Public Class Form1Tests
     End Sub
 
     <Test>
+    Public Sub J5_RatesGoOnWhenTheIntervalIsNotANumber()
+        OpenForm()
+        form.txtUpdate.Text = "500x"
+        form.cboDrives.SelectedItem = RootEntry()
+        Assert.That(WaitFor(Function() form.txtBytes.Text <> ""), [Is].True)
+        form.txtBytes.Text = ""
+        Assert.That(WaitFor(Function() form.txtBytes.Text <> ""), [Is].True)
+    End Sub
+
+    <Test>
     Public Sub J6_RefreshRebuildsTheDriveList()
         OpenForm()
         Dim shown As New List(Of String)
