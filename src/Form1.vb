@@ -330,7 +330,7 @@ Public Class Form1
         txtTotal.Text = "Refreshing..."
         txtUsed.Text = "Refreshing..."
         txtWrite.Text = "Refreshing..."
-        pgbSpace.Value = "0"
+        pgbSpace.Value = 0
         cboDrives.Enabled = False
         cboDrives.Items.Clear()
         gbSelected.Text = ""
@@ -375,7 +375,7 @@ Public Class Form1
             Dim write As String = pcWrite.NextValue / 1024 / 1024
             ' NotifyIcon text is limited to 63 characters. A longer string throws, and the empty
             ' Catch keeps the previous text.
-            nicData.Text = "Drive Data Rate" & Chr(13) & Chr(10) & "MBps: " & FormatNumber(bytes.ToString) & Chr(13) & Chr(10) & "Read MBps: " & FormatNumber(read.ToString) & Chr(13) & Chr(10) & "Write MBps: " & FormatNumber(write.ToString)
+            nicData.Text = "Drive Data Rate" & vbCrLf & "MBps: " & FormatNumber(bytes) & vbCrLf & "Read MBps: " & FormatNumber(read) & vbCrLf & "Write MBps: " & FormatNumber(write)
         Catch ex As Exception
         End Try
     End Sub
