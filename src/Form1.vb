@@ -108,9 +108,9 @@ Public Class Form1
                         Exit Sub
                     Else
                         If drive.IsReady = True Then
-                            Dim selection As String = drive.VolumeLabel & " (" & drive.Name & ")"
-                            Dim selection2 As String = cboDrives.Text
-                            If selection = selection2 Then
+                            Dim driveItem As String = drive.VolumeLabel & " (" & drive.Name & ")"
+                            Dim selectedItem As String = cboDrives.Text
+                            If driveItem = selectedItem Then
                                 If bgwSpace.CancellationPending Then
                                     Exit Sub
                                 Else
@@ -149,15 +149,15 @@ Public Class Form1
                 For Each drive As System.IO.DriveInfo In System.IO.DriveInfo.GetDrives()
                     If drive.Name <> "A:\" And drive.Name <> "B:\" And drive.DriveType <> IO.DriveType.Network Then
                         If drive.IsReady = True Then
-                            Dim selection As String = drive.VolumeLabel & " (" & drive.Name & ")"
-                            Dim selection2 As String = cboDrives.Text
-                            If selection = selection2 Then
+                            Dim driveItem As String = drive.VolumeLabel & " (" & drive.Name & ")"
+                            Dim selectedItem As String = cboDrives.Text
+                            If driveItem = selectedItem Then
                                 ' LogicalDisk counter instances are named like "C:", so the
                                 ' trailing backslash of "C:\" is stripped.
-                                Dim selection3 As String = drive.Name.Replace("\", "")
-                                pcBytes.InstanceName = selection3
-                                pcRead.InstanceName = selection3
-                                pcWrite.InstanceName = selection3
+                                Dim instanceName As String = drive.Name.Replace("\", "")
+                                pcBytes.InstanceName = instanceName
+                                pcRead.InstanceName = instanceName
+                                pcWrite.InstanceName = instanceName
                                 ' A rate counter returns 0 on its first NextValue, so the first
                                 ' reading for a drive shows zero. For example, 5,242,880 B/s gives
                                 ' 5,120 KB, shown as about 5.00 MB.
@@ -179,30 +179,30 @@ Public Class Form1
                 ' dismissed.
                 MessageBox.Show("Error: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
-            Dim startTime As String
+            Dim slept As String
             Dim interval As Integer
             ' The two interval boxes are kept equal. A positive interval sleeps once here and the
             ' block below is skipped; an interval that is not a positive Integer sleeps 500 ms.
             If txtUpdate.Text <> "" Then
                 If Integer.TryParse(txtUpdate.Text, interval) AndAlso interval > 0 Then
                     Threading.Thread.Sleep(interval)
-                    startTime = 1
+                    slept = 1
                 Else
-                    startTime = 0
+                    slept = 0
                 End If
             End If
             If txtUpdate1.Text <> "" Then
-                If Integer.TryParse(txtUpdate1.Text, interval) AndAlso interval > 0 And startTime = 0 Then
+                If Integer.TryParse(txtUpdate1.Text, interval) AndAlso interval > 0 And slept = 0 Then
                     Threading.Thread.Sleep(interval)
-                    startTime = 1
-                ElseIf startTime = 0 Then
+                    slept = 1
+                ElseIf slept = 0 Then
                     Threading.Thread.Sleep(500)
-                    startTime = 0
+                    slept = 0
                 End If
             Else
                 Threading.Thread.Sleep(500)
             End If
-            startTime = Nothing
+            slept = Nothing
         Loop
     End Sub
     Private Sub CloseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem1.Click
