@@ -57,7 +57,7 @@ Public Class Form1Tests
     End Function
 
     <Test>
-    Public Sub J2_SavedSettingsAreRead()
+    Public Sub SavedSettingsAreRead()
         OpenForm("750", "1")
         Assert.That(form.txtUpdate.Text, [Is].EqualTo("750"))
         Assert.That(form.txtUpdate1.Text, [Is].EqualTo("750"))
@@ -65,7 +65,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J2_MissingSettingsFileGivesDefaults()
+    Public Sub MissingSettingsFileGivesDefaults()
         OpenForm(update:="750")
         Assert.That(form.txtUpdate.Text, [Is].EqualTo("500"))
         Assert.That(form.txtUpdate1.Text, [Is].EqualTo("500"))
@@ -73,20 +73,20 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J2_TopOtherThanOneIsNotOnTop()
+    Public Sub TopOtherThanOneIsNotOnTop()
         OpenForm("750", "yes")
         Assert.That(form.txtUpdate.Text, [Is].EqualTo("750"))
         Assert.That(form.chkTop.Checked Or form.chkTop1.Checked Or form.TopMost, [Is].False)
     End Sub
 
     <Test>
-    Public Sub J3_DriveListHoldsTheRootDrive()
+    Public Sub DriveListHoldsTheRootDrive()
         OpenForm()
         Assert.That(form.cboDrives.Items, Has.Member(RootEntry()))
     End Sub
 
     <Test>
-    Public Sub J4_PickedDriveShowsItsSpace()
+    Public Sub PickedDriveShowsItsSpace()
         OpenForm()
         Dim root As New IO.DriveInfo(IO.Path.GetPathRoot(IO.Path.GetTempPath()))
         form.cboDrives.SelectedItem = RootEntry()
@@ -104,7 +104,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J5_WritesShowAsWriteRate()
+    Public Sub WritesShowAsWriteRate()
         OpenForm()
         form.cboDrives.SelectedItem = RootEntry()
         Dim block(4 * 1024 * 1024 - 1) As Byte
@@ -119,7 +119,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J5_RatesGoOnWhenTheIntervalIsNotANumber()
+    Public Sub RatesGoOnWhenTheIntervalIsNotANumber()
         OpenForm()
         form.txtUpdate.Text = "500x"
         form.cboDrives.SelectedItem = RootEntry()
@@ -129,7 +129,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J6_RefreshRebuildsTheDriveList()
+    Public Sub RefreshRebuildsTheDriveList()
         OpenForm()
         Dim shown As New List(Of String)
         AddHandler form.txtBytes.TextChanged, Sub()
@@ -145,7 +145,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J7_AlwaysOnTopTicksBothItems()
+    Public Sub AlwaysOnTopTicksBothItems()
         OpenForm()
         form.chkTop.PerformClick()
         Assert.That(form.chkTop1.Checked And form.TopMost, [Is].True)
@@ -154,7 +154,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J8_IntervalBoxesHoldTheSameValue()
+    Public Sub IntervalBoxesHoldTheSameValue()
         OpenForm()
         form.txtUpdate1.Text = "250"
         Assert.That(form.txtUpdate.Text, [Is].EqualTo("250"))
@@ -163,7 +163,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J8_EmptiedIntervalBoxBecomesOne()
+    Public Sub EmptiedIntervalBoxBecomesOne()
         OpenForm()
         form.txtUpdate.Text = ""
         Assert.That(form.txtUpdate.Text, [Is].EqualTo("1"))
@@ -171,7 +171,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J9_MinimizeHidesAndShowBringsBack()
+    Public Sub MinimizeHidesAndShowBringsBack()
         OpenForm()
         ' Asked again until the window manager, which may not have taken the new window yet,
         ' minimizes it.
@@ -186,7 +186,7 @@ Public Class Form1Tests
     End Sub
 
     <Test>
-    Public Sub J12_AboutOpensAndCloses()
+    Public Sub AboutOpensAndCloses()
         OpenForm()
         Dim title As String = Nothing
         Dim timer As New Timer With {.Interval = 100}

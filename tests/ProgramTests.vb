@@ -47,13 +47,13 @@ Public Class ProgramTests
     End Function
 
     <Test>
-    Public Sub J1_StartOpensTheMainWindow()
+    Public Sub StartOpensTheMainWindow()
         Assert.That(MainWindow(), [Is].Not.Null)
         Assert.That(program.HasExited, [Is].False)
     End Sub
 
     <Test>
-    Public Sub J11_FileCloseSavesSettingsAndEnds()
+    Public Sub FileCloseSavesSettingsAndEnds()
         Dim window As String = MainWindow()
         Assert.That(window, [Is].Not.Null)
         IO.File.Delete(IO.Path.Combine(folder, "update.bin"))
